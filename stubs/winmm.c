@@ -1,0 +1,48 @@
+/* Stand-in for winmm.dll's joystick calls, built into libwinmm.so. The joystick is the file
+   "joystick" in CYNOTOR_STUBS: one line "BUTTONS X Y", BUTTONS the dwButtons mask. No file means
+   the joystick is unplugged. */
+#include <stdint.h>
+#include "stubs.h"
+
+#define JOYERR_UNPLUGGED 167
+
+typedef struct {
+    int32_t dwSize, dwFlags, dwXpos, dwYpos, dwZpos, dwRpos, dwUpos, dwVpos;
+    int32_t dwButtons, dwButtonNumber, dwPOV, dwReserved1, dwReserved2;
+} JOYINFOEX;
+
+static int read_joystick(int32_t *buttons, int32_t *x, int32_t *y)
+{
+    FILE *f = stub_open("joystick", "r");
+    int n;
+    if (!f)
+        return JOYERR_UNPLUGGED;
+    n = fscanf(f, "%d %d %d", buttons, x, y);
+    fclose(f);
+    return n == 3 ? 0 : JOYERR_UNPLUGGED;
+}
+
+int joyGetDevCapsA(int uJoyID, void *pjc, int cjc)
+{
+    int32_t buttons, x, y;
+    (void)uJoyID;
+    (void)pjc;
+    (void)cjc;
+    return read_joystick(&buttons, &x, &y);
+}
+
+int joyGetPosEx(int uJoyID, JOYINFOEX *pji)
+{
+    int32_t buttons, x, y, bit;
+    (void)uJoyID;
+    if (read_joystick(&buttons, &x, &y))
+        return JOYERR_UNPLUGGED;
+    pji->dwXpos = x;
+    pji->dwYpos = y;
+    pji->dwButtons = buttons;
+    pji->dwButtonNumber = 0;
+    for (bit = 0; bit < 32; bit++)
+        if (buttons & (1 << bit))
+            pji->dwButtonNumber++;
+    return 0;
+}
