@@ -49,9 +49,7 @@ Public Class frmEdit
         nodelist = xmlDoc.SelectNodes("//AppInfo")
 
         ' Remove the old rows first, since this also runs after each add, edit or delete.
-        For Each item In ListView1.Items
-            item.Remove()
-        Next
+        ListView1.Items.Clear()
 
         'Loop through the node list displaying the data from
         'each node

@@ -34,4 +34,49 @@ Module Fixture
         x.Load(sSettingsPath)
         Return x.SelectNodes("/dataroot/AppInfo/ProgramName").Cast(Of Xml.XmlNode)().Select(Function(n) n.InnerText).ToArray()
     End Function
+
+    Function Rows(ByVal List As ListView) As String()
+        Return List.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' Does Press, which opens a modal window, and answers that window with Answer once it is up, as
+    ''' a person would. A failure in Answer closes the window and fails the test.
+    ''' </summary>
+    Sub Answering(ByVal Press As Action, ByVal Answer As Action(Of Form))
+        Dim Before As Form() = Application.OpenForms.Cast(Of Form)().ToArray()
+        Dim Failure As Exception = Nothing
+        Dim Waiting As New Timer With {.Interval = 50}
+        AddHandler Waiting.Tick,
+            Sub()
+                Dim Dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso Not Before.Contains(f))
+                If Dialog Is Nothing Then Return
+                Waiting.Stop()
+                Try
+                    Answer(Dialog)
+                Catch ex As Exception
+                    Failure = ex
+                    Dialog.Close()
+                End Try
+            End Sub
+        Waiting.Start()
+        Press()
+        Waiting.Dispose()
+        If Failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(Failure).Throw()
+    End Sub
+
+    ''' <summary>Clicks the button of a message box that reads sText.</summary>
+    Sub Reply(ByVal Box As Form, ByVal sText As String)
+        Box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = sText).PerformClick()
+    End Sub
+
+    ''' <summary>Lets the forms' timers run until Done answers True, for five seconds at the most.</summary>
+    Sub WaitFor(ByVal Done As Func(Of Boolean))
+        Dim Until As Date = Now.AddSeconds(5)
+        While Not Done() AndAlso Now < Until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+        Assert.True(Done())
+    End Sub
 End Module
