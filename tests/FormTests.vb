@@ -147,7 +147,6 @@ Public Class EditorTests
                       Wizard.cmdNext.PerformClick()
                       Wizard.Button4.PerformClick()
                       Wizard.RadioButton4.PerformClick()
-                      Wizard.Button1.PerformClick()
                       Wizard.cmdBack.PerformClick()
                       Wizard.cmdNext.PerformClick()
                       Wizard.cmdNext.PerformClick()

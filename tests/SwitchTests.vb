@@ -5,6 +5,7 @@ Public Class SwitchTests
 
     ''' <summary>Starts frmMain with a joystick, then points it at a copy of the settings.</summary>
     Public Sub New()
+        sCurrentApp = "CYNOTOR"
         StubFile("joystick", "0 0 0")
         Main.Show()
         UseSettings(Preset("Sketch Pad", "Sketch Pad", "0110065", "12", "None"), Preset("Mail", "Inbox", "15"))
