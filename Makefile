@@ -2,7 +2,7 @@
 # make test: all of that, then the tests under Xvfb. make run: starts Cynotor on the display.
 STUBS := $(CURDIR)/stubs
 CYNOTOR_STUBS ?= /tmp/cynotor-stubs
-XUNIT = $(shell dotnet nuget locals global-packages -l | sed -n 's/^global-packages: //p')xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
+XUNIT = $(shell dotnet nuget locals global-packages -l | sed -n 's/^global-packages: //p')/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 
 all: $(STUBS)/libwinmm.so $(STUBS)/libuser32.so $(STUBS)/libshell32.so
 	dotnet build tests/Cynotor.Tests.vbproj
