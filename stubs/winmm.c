@@ -33,16 +33,12 @@ int joyGetDevCapsA(int uJoyID, void *pjc, int cjc)
 
 int joyGetPosEx(int uJoyID, JOYINFOEX *pji)
 {
-    int32_t buttons, x, y, bit;
+    int32_t buttons, x, y;
     (void)uJoyID;
     if (read_joystick(&buttons, &x, &y))
         return JOYERR_UNPLUGGED;
     pji->dwXpos = x;
     pji->dwYpos = y;
     pji->dwButtons = buttons;
-    pji->dwButtonNumber = 0;
-    for (bit = 0; bit < 32; bit++)
-        if (buttons & (1 << bit))
-            pji->dwButtonNumber++;
     return 0;
 }

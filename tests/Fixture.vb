@@ -39,6 +39,10 @@ Module Fixture
         Return List.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()
     End Function
 
+    Sub SelectRow(ByVal List As ListView, ByVal sName As String)
+        List.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = sName).Selected = True
+    End Sub
+
     ''' <summary>
     ''' Does Press, which opens a modal window, and answers that window with Answer once it is up, as
     ''' a person would. A failure in Answer closes the window and fails the test.

@@ -40,10 +40,6 @@ Public Class EditorTests
         Edit.Show()
     End Sub
 
-    Private Sub SelectRow(ByVal sName As String)
-        Edit.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = sName).Selected = True
-    End Sub
-
     <Fact>
     Public Sub List_ShowsEachPresetThroughAutoFormat()
         Dim Entry As sNewEntry = Preset("Reader", "Reader", "0100065", "13", "None", "C:\Tools\Notes.exe")
@@ -60,9 +56,9 @@ Public Class EditorTests
     Public Sub Remove_DeletesTheSelectedPresetOnYesOnly()
         Open(Preset("Alpha", "A"), Preset("Beta", "B"), Preset("Gamma", "C"))
 
-        SelectRow("Beta")
+        SelectRow(Edit.ListView1, "Beta")
         Answering(AddressOf Edit.cmdRemove.PerformClick, Sub(Box) Reply(Box, "No"))
-        SelectRow("Beta")
+        SelectRow(Edit.ListView1, "Beta")
         Answering(AddressOf Edit.cmdRemove.PerformClick,
                   Sub(Box)
                       Assert.Equal("Beta", Box.Text)
@@ -74,7 +70,7 @@ Public Class EditorTests
         ' Nothing selected, or the Default preset: a message, and nothing is deleted.
         Edit.ListView1.SelectedItems.Clear()
         Answering(AddressOf Edit.cmdRemove.PerformClick, Sub(Box) Reply(Box, "OK"))
-        SelectRow("Default")
+        SelectRow(Edit.ListView1, "Default")
         Answering(AddressOf Edit.cmdRemove.PerformClick, Sub(Box) Reply(Box, "OK"))
         Assert.Equal({"Default", "Alpha", "Gamma"}, ProgramNames())
     End Sub
@@ -109,7 +105,7 @@ Public Class EditorTests
     <Fact>
     Public Sub Edit_ReplacesTheStoredPreset()
         Open(Preset("Sketch Pad", "Sketch", "10"), Preset("Mail", "Inbox"))
-        SelectRow("Sketch Pad")
+        SelectRow(Edit.ListView1, "Sketch Pad")
         Answering(AddressOf Edit.cmdEdit.PerformClick,
                   Sub(Form)
                       Dim Wizard As frmWizard = Form
@@ -128,7 +124,7 @@ Public Class EditorTests
     <Fact>
     Public Sub SwitchButton_TakesAKeystrokeAMouseClickOrNone_AndCancelRestores()
         Open(Preset("Player", "Player", "10", "10", "10", "13"))
-        SelectRow("Player")
+        SelectRow(Edit.ListView1, "Player")
         StubFile("keys", "17 65")
         Answering(AddressOf Edit.cmdEdit.PerformClick,
                   Sub(Form)

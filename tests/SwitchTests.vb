@@ -66,7 +66,7 @@ Public Class SwitchTests
 
         Dim Edit As frmEdit = Global.Cynotor.My.MyProject.Forms.frmEdit
         Edit.Show()
-        Edit.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "Mail").Selected = True
+        SelectRow(Edit.ListView1, "Mail")
         Answering(AddressOf Edit.cmdEdit.PerformClick,
                   Sub(Form)
                       Dim Wizard As frmWizard = Form
