@@ -1,9 +1,10 @@
 /* Stand-in for winmm.dll's joystick calls, built into libwinmm.so. The joystick is the file
    "joystick" in CYNOTOR_STUBS: one line "BUTTONS X Y", BUTTONS the dwButtons mask. No file means
-   the joystick is unplugged. */
+   the joystick is unplugged. joyGetPosEx refuses a dwSize other than the structure's size. */
 #include <stdint.h>
 #include "stubs.h"
 
+#define JOYERR_PARMS 165
 #define JOYERR_UNPLUGGED 167
 
 typedef struct {
@@ -35,6 +36,8 @@ int joyGetPosEx(int uJoyID, JOYINFOEX *pji)
 {
     int32_t buttons, x, y;
     (void)uJoyID;
+    if (pji->dwSize != (int32_t)sizeof *pji)
+        return JOYERR_PARMS;
     if (read_joystick(&buttons, &x, &y))
         return JOYERR_UNPLUGGED;
     pji->dwXpos = x;
