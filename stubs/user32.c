@@ -1,11 +1,10 @@
 /* Stand-in for user32.dll, built into libuser32.so. In CYNOTOR_STUBS, "keys" lists the virtual-key
    codes held down, "window" holds the foreground window's title, and keybd_event and mouse_event
    append a line each to "input.log". */
-#include <stdint.h>
 #include <string.h>
 #include "stubs.h"
 
-int GetAsyncKeyState(int64_t vKey)
+int GetAsyncKeyState(int vKey)
 {
     FILE *f = stub_open("keys", "r");
     long held;
