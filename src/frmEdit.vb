@@ -44,6 +44,7 @@ Public Class frmEdit
 
         xmlDoc = New XmlDocument() 'Create an XML document object
         xmlDoc.Load(sSettingsPath) 'Load the XML document from the specified file
+        If Err.Number <> 0 Then MessageBox.Show("The settings file could not be read: " & sSettingsPath, "Error", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         'Get the list of AppInfo nodes 
         nodelist = xmlDoc.SelectNodes("//AppInfo")
@@ -67,33 +68,35 @@ Public Class frmEdit
             'Publisher
             sItems(1) = node.SelectSingleNode("Publisher").InnerText
 
+            ' A missing action element reads as Nothing, shown as not assigned, rather than
+            ' failing and leaving sTemp with the previous action.
             'Button 1
-            sTemp = node.SelectSingleNode("Button1Action").InnerText
+            sTemp = node.SelectSingleNode("Button1Action")?.InnerText
             sTemp = AutoFormat(sTemp)
             sItems(2) = sTemp
 
             'Button 2
-            sTemp = node.SelectSingleNode("Button2Action").InnerText
+            sTemp = node.SelectSingleNode("Button2Action")?.InnerText
             sTemp = AutoFormat(sTemp)
             sItems(3) = sTemp
 
             'Button 3
-            sTemp = node.SelectSingleNode("Button3Action").InnerText
+            sTemp = node.SelectSingleNode("Button3Action")?.InnerText
             sTemp = AutoFormat(sTemp)
             sItems(4) = sTemp
 
             'Button 4
-            sTemp = node.SelectSingleNode("Button4Action").InnerText
+            sTemp = node.SelectSingleNode("Button4Action")?.InnerText
             sTemp = AutoFormat(sTemp)
             sItems(5) = sTemp
 
             'Button 5
-            sTemp = node.SelectSingleNode("Button5Action").InnerText
+            sTemp = node.SelectSingleNode("Button5Action")?.InnerText
             sTemp = AutoFormat(sTemp)
             sItems(6) = sTemp
 
             'Button 6
-            sTemp = node.SelectSingleNode("Button6Action").InnerText
+            sTemp = node.SelectSingleNode("Button6Action")?.InnerText
             sTemp = AutoFormat(sTemp)
             sItems(7) = sTemp
 
