@@ -270,6 +270,11 @@ Public Class frmWizard
         ' Processes are matched by window title, and the first process with that title wins. Next
         ' appears only after a match.
         NewEntry.sTitleBarContents = ListView1.SelectedItems.Item(0).Text
+        ' Cleared first, so a process whose module cannot be read leaves them empty rather than
+        ' holding the previous selection's details.
+        NewEntry.sProgramName = ""
+        NewEntry.sPublisher = ""
+        NewEntry.sExePath = ""
 
         For iLoop = 0 To oApps.Length - 1
             If oApps(iLoop).MainWindowTitle = NewEntry.sTitleBarContents Then
