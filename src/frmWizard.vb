@@ -18,6 +18,7 @@ Public Class frmWizard
 
     Private Sub frmWizard_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Bounds of 6 give indices 0 to 6. Buttons use 1 to 6, and index 0 is never read.
+        NewEntry = Nothing
         ReDim NewEntry.sButtonAction(6)
         ReDim BackupEntry.sButtonAction(6)
 
@@ -87,10 +88,11 @@ Public Class frmWizard
 
                 lblInstruction.Text = "Please enter preset details"
 
-                ' When a stored preset name is set, its details replace NewEntry. Back is hidden
-                ' because step 10 would clear sAppName and all six actions.
+                ' When a stored preset name is set, its details replace NewEntry the first time
+                ' this step shows, so Back from step 30 keeps the edits. Back is hidden because
+                ' step 10 would clear sAppName and all six actions.
                 If sAppName > "" Then
-                    NewEntry = modInput.LoadCommand(sAppName, "")
+                    If NewEntry.sProgramName Is Nothing Then NewEntry = modInput.LoadCommand(sAppName, "")
                     cmdBack.Visible = False
                 End If
 
@@ -200,9 +202,11 @@ Public Class frmWizard
     End Sub
 
     Private Sub cmdNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNext.Click
-        ' OK on step 40 returns to the overview and keeps the edits. The backup is only restored
-        ' by Cancel.
+        ' OK on step 40 stops key capture, returns to the overview and keeps the edits. The backup
+        ' is only restored by Cancel.
         If lWizardIndex = 40 Then
+            Timer1.Enabled = False
+            RadioButton1.Text = "Key Press"
             lWizardIndex = 30
             UpdateScreen()
         Else
@@ -479,6 +483,7 @@ Public Class frmWizard
         Dim sDirectory As String
 
         OpenFileDialog1.Filter = "Applications (*.exe)|*.exe"
+        OpenFileDialog1.FileName = ""
 
         OpenFileDialog1.ShowDialog()
         sDirectory = OpenFileDialog1.FileName

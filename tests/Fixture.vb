@@ -83,4 +83,10 @@ Module Fixture
         End While
         Assert.True(Done())
     End Sub
+
+    ''' <summary>Lets the forms' timers run for lMilliseconds.</summary>
+    Sub Pump(ByVal lMilliseconds As Integer)
+        Dim Until As Date = Now.AddMilliseconds(lMilliseconds)
+        WaitFor(Function() Now >= Until)
+    End Sub
 End Module

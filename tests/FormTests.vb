@@ -104,7 +104,9 @@ Public Class EditorTests
 
     <Fact>
     Public Sub Edit_ReplacesTheStoredPreset()
-        Open(Preset("Sketch Pad", "Sketch", "10"), Preset("Mail", "Inbox"))
+        Dim Stored As sNewEntry = Preset("Sketch Pad", "Sketch", "10")
+        Stored.sExePath = "C:\Tools\Sketch.exe"
+        Open(Stored, Preset("Mail", "Inbox"))
         SelectRow(Edit.ListView1, "Sketch Pad")
         Answering(AddressOf Edit.cmdEdit.PerformClick,
                   Sub(Form)
@@ -112,24 +114,39 @@ Public Class EditorTests
                       Assert.Equal("Sketch", Wizard.txtTitle.Text)
                       Wizard.txtPublisher.Text = "New Works"
                       Wizard.cmdNext.PerformClick()
+                      Wizard.Button2.PerformClick()
+                      Wizard.RadioButton2.PerformClick()
+                      Wizard.cmbMouse.Text = "Right Click"
+                      Wizard.cmdNext.PerformClick()
+                      ' Back to the details and on again keeps the changes made so far.
+                      Wizard.cmdBack.PerformClick()
+                      Assert.Equal("New Works", Wizard.txtPublisher.Text)
+                      Wizard.cmdNext.PerformClick()
                       Wizard.cmdNext.PerformClick()
                       Wizard.cmdNext.PerformClick()
                   End Sub)
 
         Assert.Equal({"Default", "Mail", "Sketch Pad"}, ProgramNames())
         Dim Saved As sNewEntry = LoadCommand("Sketch Pad", "")
-        Assert.Equal({"New Works", "Sketch", "10"}, {Saved.sPublisher, Saved.sTitleBarContents, Saved.sButtonAction(1)})
+        Assert.Equal({"New Works", "Sketch", "C:\Tools\Sketch.exe", "10", "15"},
+                     {Saved.sPublisher, Saved.sTitleBarContents, Saved.sExePath, Saved.sButtonAction(1), Saved.sButtonAction(2)})
     End Sub
 
     <Fact>
-    Public Sub SwitchButton_TakesAKeystrokeAMouseClickOrNone_AndCancelRestores()
+    Public Sub SwitchButton_TakesAKeystrokeAMouseClickAProgramOrNone_AndCancelRestores()
         Open(Preset("Player", "Player", "10", "10", "10", "13"))
         SelectRow(Edit.ListView1, "Player")
         StubFile("keys", "17 65")
+        Dim sProgram As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Cynotor.exe")
         Answering(AddressOf Edit.cmdEdit.PerformClick,
                   Sub(Form)
                       Dim Wizard As frmWizard = Form
                       Wizard.cmdNext.PerformClick()
+                      ' OK before a key is taken ends the capture, so keys held later leave button 6.
+                      Wizard.Button6.PerformClick()
+                      Wizard.RadioButton1.PerformClick()
+                      Wizard.cmdNext.PerformClick()
+                      Pump(1000)
                       Wizard.Button1.PerformClick()
                       Wizard.RadioButton1.PerformClick()
                       WaitFor(Function() Wizard.lblKey.Text = "KeyPress: Ctrl-A")
@@ -144,11 +161,24 @@ Public Class EditorTests
                       Wizard.Button4.PerformClick()
                       Wizard.RadioButton4.PerformClick()
                       Wizard.cmdBack.PerformClick()
+                      ' Browse takes a program; a later Browse cancelled for button 6 leaves it as it was.
+                      Wizard.Button5.PerformClick()
+                      Wizard.RadioButton3.PerformClick()
+                      Answering(AddressOf Wizard.cmdBrowse.PerformClick,
+                                Sub(Dialog)
+                                    Dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = sProgram
+                                    Reply(Dialog, "Open")
+                                End Sub)
+                      Wizard.cmdNext.PerformClick()
+                      Wizard.Button6.PerformClick()
+                      Wizard.RadioButton3.PerformClick()
+                      Answering(AddressOf Wizard.cmdBrowse.PerformClick, Sub(Dialog) Reply(Dialog, "Cancel"))
+                      Wizard.cmdNext.PerformClick()
                       Wizard.cmdNext.PerformClick()
                       Wizard.cmdNext.PerformClick()
                   End Sub)
         StubFile("keys", Nothing)
 
-        Assert.Equal({"0010065", "15", "None", "13"}, LoadCommand("Player", "").sButtonAction.Skip(1).Take(4))
+        Assert.Equal({"0010065", "15", "None", "13", sProgram, ""}, LoadCommand("Player", "").sButtonAction.Skip(1))
     End Sub
 End Class

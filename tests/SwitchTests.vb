@@ -16,11 +16,6 @@ Public Class SwitchTests
         StubFile("window", Nothing)
     End Sub
 
-    Private Sub Pump(ByVal lMilliseconds As Integer)
-        Dim Until As Date = Now.AddMilliseconds(lMilliseconds)
-        WaitFor(Function() Now >= Until)
-    End Sub
-
     ''' <summary>
     ''' Puts the window sTitle in front, holds switch lSwitch down for several ticks, and answers
     ''' what the stand-ins were sent.
