@@ -17,8 +17,9 @@ Public Class frmWizard
     Private Declare Function GetAsyncKeyState Lib "user32" (ByVal vKey As Integer) As Integer
 
     Private Sub frmWizard_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Bounds of 6 give indices 0 to 6. Buttons use 1 to 6, and index 0 is never read.
+        ' Each opening starts from an empty preset, which step 20 fills from a stored one.
         NewEntry = Nothing
+        ' Bounds of 6 give indices 0 to 6. Buttons use 1 to 6, and index 0 is never read.
         ReDim NewEntry.sButtonAction(6)
         ReDim BackupEntry.sButtonAction(6)
 
