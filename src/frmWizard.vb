@@ -71,7 +71,7 @@ Public Class frmWizard
                 ListView1.Visible = True
 
                 For lLoop = 1 To 6
-                    NewEntry.sButtonAction((lLoop)) = ""
+                    NewEntry.sButtonAction(lLoop) = ""
                 Next lLoop
             Case 20
                 cmdNext.Text = "Next"
@@ -115,12 +115,12 @@ Public Class frmWizard
                 ListView1.Visible = False
                 lblInstruction.Text = "Please select button(s) you would like to configure and click NEXT when finished"
 
-                Button1.Text = modInput.AutoFormat(NewEntry.sButtonAction((1)))
-                Button2.Text = modInput.AutoFormat(NewEntry.sButtonAction((2)))
-                Button3.Text = modInput.AutoFormat(NewEntry.sButtonAction((3)))
-                Button4.Text = modInput.AutoFormat(NewEntry.sButtonAction((4)))
-                Button5.Text = modInput.AutoFormat(NewEntry.sButtonAction((5)))
-                Button6.Text = modInput.AutoFormat(NewEntry.sButtonAction((6)))
+                Button1.Text = modInput.AutoFormat(NewEntry.sButtonAction(1))
+                Button2.Text = modInput.AutoFormat(NewEntry.sButtonAction(2))
+                Button3.Text = modInput.AutoFormat(NewEntry.sButtonAction(3))
+                Button4.Text = modInput.AutoFormat(NewEntry.sButtonAction(4))
+                Button5.Text = modInput.AutoFormat(NewEntry.sButtonAction(5))
+                Button6.Text = modInput.AutoFormat(NewEntry.sButtonAction(6))
             Case 40
                 cmdNext.Text = "OK"
                 cmdBack.Text = "Cancel"
@@ -144,7 +144,7 @@ Public Class frmWizard
 
                 'backup entries in case they cancel
                 For lLoop = 1 To 6
-                    BackupEntry.sButtonAction((lLoop)) = NewEntry.sButtonAction((lLoop))
+                    BackupEntry.sButtonAction(lLoop) = NewEntry.sButtonAction(lLoop)
                 Next lLoop
                 ' No action mode is active until the user picks one, so the key timer cannot start
                 ' on its own.
@@ -245,7 +245,7 @@ Public Class frmWizard
         If lWizardIndex = 40 Then
             'reset to original values before cancel
             For lLoop = 1 To 6
-                NewEntry.sButtonAction((lLoop)) = BackupEntry.sButtonAction((lLoop))
+                NewEntry.sButtonAction(lLoop) = BackupEntry.sButtonAction(lLoop)
             Next lLoop
         End If
 
@@ -346,8 +346,8 @@ Public Class frmWizard
 
         ' With only modifiers held, a value is stored on each tick and capture keeps running.
         If lCheck > 0 Then
-            NewEntry.sButtonAction((lButtonIndex)) = Format(lCheck, "0000000")
-            lblKey.Text = modInput.AutoFormat(NewEntry.sButtonAction((lButtonIndex)))
+            NewEntry.sButtonAction(lButtonIndex) = Format(lCheck, "0000000")
+            lblKey.Text = modInput.AutoFormat(NewEntry.sButtonAction(lButtonIndex))
         End If
     End Sub
 
@@ -473,7 +473,7 @@ Public Class frmWizard
         cmdChange.Enabled = False
 
         ' The literal "None" marks a button with no action.
-        NewEntry.sButtonAction((lButtonIndex)) = "None"
+        NewEntry.sButtonAction(lButtonIndex) = "None"
 
         lblKey.Text = ""
         cmbMouse.Text = ""
@@ -491,7 +491,7 @@ Public Class frmWizard
 
         ' A cancelled dialog returns an empty name, and the previous action is kept.
         If sDirectory > "" Then
-            NewEntry.sButtonAction((lButtonIndex)) = sDirectory
+            NewEntry.sButtonAction(lButtonIndex) = sDirectory
             lblApp.Text = sDirectory
         End If
     End Sub
