@@ -314,7 +314,6 @@ Public Class frmWizard
 
         ' Starts at 2, so the left mouse button is never captured.
         For lLoop = 2 To 230
-            lToggle = 0
             lToggle = GetAsyncKeyState(lLoop)
 
             If lToggle Then
